@@ -782,3 +782,48 @@ Public Class Base_Texte160
     <System.Xml.Serialization.XmlAttributeAttribute()> _
     Public V As String
 End Class
+
+Public Class Base_Num2
+    <System.Xml.Serialization.XmlAttributeAttribute()> _
+    Public V As String
+End Class
+
+Public Class Base_Texte100
+    <System.Xml.Serialization.XmlAttributeAttribute()> _
+    Public V As String
+End Class
+
+Public Class Base_Texte250
+    <System.Xml.Serialization.XmlAttributeAttribute()> _
+    Public V As String
+End Class
+
+Public Class Base_Texte15
+    <System.Xml.Serialization.XmlAttributeAttribute()> _
+    Public V As String
+End Class
+
+Public Class Base_Alphanum3
+    <System.Xml.Serialization.XmlAttributeAttribute()> _
+    Public V As String
+End Class
+
+Public Class Base_Alphanum20
+    <System.Xml.Serialization.XmlAttributeAttribute()> _
+    Public V As String
+End Class
+
+Public Class Base_Alphanum50
+    <System.Xml.Serialization.XmlAttributeAttribute()> _
+    Public V As String
+End Class
+
+Public Class Base_Annee
+    <System.Xml.Serialization.XmlAttributeAttribute()> _
+    Public V As String
+End Class
+
+Public Class Base_Chaine3
+    <System.Xml.Serialization.XmlAttributeAttribute()> _
+    Public V As String
+End Class

@@ -151,3 +151,29 @@ End Class
         <XmlElementAttribute(Form:=XmlSchemaForm.Unqualified)> _
         Public Adresse As Base_Texte38
     End Class
+
+    ' Racine du fichier PES Aller : enveloppe, en-tête puis bloc des pièces jointes
+    Public Class PES_Aller
+        <XmlElementAttribute(Form:=XmlSchemaForm.Unqualified)> _
+        Public Enveloppe As TEnveloppe
+        <XmlElementAttribute(Form:=XmlSchemaForm.Unqualified)> _
+        Public EnTetePES As TEnTetePES
+        <XmlElementAttribute(Form:=XmlSchemaForm.Unqualified)> _
+        Public PES_PJ As TPES_PJs
+    End Class
+
+    Public Class TEnveloppe
+        <XmlElementAttribute(Form:=XmlSchemaForm.Unqualified)> _
+        Public Parametres As TParametres
+        <XmlElementAttribute(Form:=XmlSchemaForm.Unqualified)> _
+        Public Emetteur As TCarteVisite
+    End Class
+
+    Public Class TParametres
+        <XmlElementAttribute(Form:=XmlSchemaForm.Unqualified)> _
+        Public Version As Base_Num2
+        <XmlElementAttribute(Form:=XmlSchemaForm.Unqualified)> _
+        Public TypFic As Base_Texte32
+        <XmlElementAttribute(Form:=XmlSchemaForm.Unqualified)> _
+        Public NomFic As Base_Texte100
+    End Class

@@ -54,3 +54,31 @@ Public Class SignaturePropertyType
     <System.Xml.Serialization.XmlAttributeAttribute(DataType:="ID")> _
     Public Id As String
 End Class
+
+<System.Xml.Serialization.XmlRootAttribute("Transform", Namespace:="", IsNullable:=False)> _
+Public Class TransformType
+End Class
+
+<System.Xml.Serialization.XmlRootAttribute("Object", Namespace:="", IsNullable:=False)> _
+Public Class ObjectType
+End Class
+
+<System.Xml.Serialization.XmlRootAttribute("X509Data", Namespace:="", IsNullable:=False)> _
+Public Class X509DataType
+End Class
+
+<System.Xml.Serialization.XmlRootAttribute("PGPData", Namespace:="", IsNullable:=False)> _
+Public Class PGPDataType
+End Class
+
+<System.Xml.Serialization.XmlRootAttribute("KeyValue", Namespace:="", IsNullable:=False)> _
+Public Class KeyValueType
+End Class
+
+<System.Xml.Serialization.XmlRootAttribute("RetrievalMethod", Namespace:="", IsNullable:=False)> _
+Public Class RetrievalMethodType
+End Class
+
+<System.Xml.Serialization.XmlRootAttribute("SPKIData", Namespace:="", IsNullable:=False)> _
+Public Class SPKIDataType
+End Class

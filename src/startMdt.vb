@@ -31,4 +31,12 @@ Module startMdt
         Recettes.ShowDialog()
         Recettes.Dispose()
     End Sub
+
+    ' Ecrit l'objet en XML UTF-8 dans le fichier, en remplaçant un fichier de même nom
+    Public Sub SerializeObjectUtf8AndReplace(ByVal Fichier As String, ByVal Objet As Object)
+        Dim Serialiseur As New XmlSerializer(Objet.GetType())
+        Using Ecrivain As New StreamWriter(Fichier, False, Encoding.UTF8)
+            Serialiseur.Serialize(Ecrivain, Objet)
+        End Using
+    End Sub
 End Module

@@ -94,4 +94,73 @@ Public Class ExportTests
 
         Assert.Equal("Hélios|Le fichier est mémorisé sur :" & vbCrLf & "c:\helios\" & Path.GetFileNameWithoutExtension(Nom), Messages.Single())
     End Sub
+    <Fact>
+    Public Sub UnreadableRecetteAlShowsAnErrorAndWritesNothing()
+        Lancer()
+
+        Assert.Equal("|Erreur ouverture Fichier RECETTEAl", Messages.Single())
+        Assert.Empty(FichiersEcrits())
+    End Sub
+
+    <Fact>
+    Public Sub EmptyRecetteAlStopsSilently()
+        Ecrire("RECETTEAl", "")
+
+        Lancer(Dossier & "docs/", "2024", "42")
+
+        Assert.Empty(Messages)
+        Assert.Empty(FichiersEcrits())
+    End Sub
+
+    <Fact>
+    Public Sub MissingRecettePJStillWritesEnvelopeAndHeader()
+        EcrireEnTete("")
+
+        Lancer(Dossier & "docs/", "2024", "42")
+
+        Dim Xml = Sortie()
+        Assert.NotNull(Xml.SelectSingleNode("/PES_Aller/Enveloppe/Parametres/NomFic"))
+        Assert.Equal("0750000", Xml.SelectSingleNode("/PES_Aller/EnTetePES/IdPost/@V").Value)
+        Assert.Null(Xml.SelectSingleNode("/PES_Aller/PES_PJ"))
+        Assert.StartsWith("Hélios|", Messages.Single())
+    End Sub
+
+    <Theory>
+    <InlineData("12345678901234567890", "12345678901234567890")>
+    <InlineData("   ", Nothing)>
+    Public Sub FinJurIsWrittenOnlyWhenGiven(Champ As String, Attendu As String)
+        EcrireEnTete(Champ)
+
+        Lancer(Dossier & "docs/", "2024", "42")
+
+        Assert.Equal(Attendu, Sortie().SelectSingleNode("/PES_Aller/EnTetePES/FinJur/@V")?.Value)
+    End Sub
+
+    ' ToPJ reads the attachment at ChemDoc & "Titre\archives" & Exer & "\gz\" & id & name & ".gz".
+    Private Function TypeMime(NomPJ As String) As String
+        ChemDoc = Dossier & "docs/"
+        Exer = "2024"
+        File.WriteAllBytes(Dossier & "docs/Titre/archives2024/gz/A1" & NomPJ & ".gz", {1})
+        Using Formulaire As New PesTitres
+            Return Formulaire.ToPJ("01", "A1", "nom", "description", NomPJ).Contenu.Fichier.MIMEType
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub ToPJTakesTheMimeTypeFromTheKnownExtensionsInBothCases()
+        Dim Attendus As New Dictionary(Of String, String) From {
+            {"pdf", "application/pdf"}, {"xls", "application/excel"}, {"doc", "application/msword"},
+            {"docx", "application/msword"}, {"rtf", "application/rtf"}, {"xhl", "application/xhl"},
+            {"jpe", "application/jpeg"}, {"jpeg", "application/jpeg"}, {"jpg", "application/jpeg"},
+            {"html", "text/html"}, {"txt", "text/plain"}, {"xml", "text/xml"}}
+        For Each Extension In Attendus.Keys
+            Assert.Equal(Attendus(Extension), TypeMime("f." & Extension))
+            Assert.Equal(Attendus(Extension), TypeMime("f." & Extension.ToUpper()))
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub ToPJKeepsTheDefaultMimeTypeForAnUnknownExtension()
+        Assert.Equal("application/typ", TypeMime("f.odt"))
+    End Sub
 End Class

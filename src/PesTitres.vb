@@ -56,6 +56,7 @@ Public Class PesTitres
         ' LectMandat returns "" at end of file or on a read error, so an empty header stops the
         ' export before anything is written.
         If Trim(Ligne) = "" Then
+            FileClose(NumFic)
             Return
         End If
 
@@ -95,6 +96,7 @@ Public Class PesTitres
         SchPj = "RECETTES-" & Trim(TabLigne(2)) & "-" & Trim(TabLigne(3)) & "-PJTitre-" & numMdt & "-Du" & DteFic
 
         Ligne = LectMandat("0002", NumFic)
+        FileClose(NumFic)
         If Trim(Ligne) = "" Then
             Return
         End If
@@ -123,7 +125,7 @@ Public Class PesTitres
         newPES_Aller.EnTetePES.CodBud.V = TabLigne(4)
         newPES_Aller.EnTetePES.LibelleColBud.V = TabLigne(5)
         Budget.Text = TabLigne(4)
-        ' RECETTEAl is still open at this point, so FreeFile returns a different file number.
+        ' RECETTEAl is closed by now, so FreeFile may return the same file number.
         NumFic = FreeFile()
         ident = 0
 
@@ -157,7 +159,15 @@ Public Class PesTitres
                     ' Each attachment line needs at least six fields. Field 0 becomes the
                     ' reference TypeObjet, 2 the unique id, 4 the description and 5 the compressed
                     ' file name.
-                    newPES_Aller.PES_PJ.PJ(ident) = ToPJ(TabLigne(0), TabLigne(2), TabLigne(3), TabLigne(4), TabLigne(5))
+                    ' An attachment whose compressed file cannot be read stops the export, and
+                    ' nothing is written.
+                    Try
+                        newPES_Aller.PES_PJ.PJ(ident) = ToPJ(TabLigne(0), TabLigne(2), TabLigne(3), TabLigne(4), TabLigne(5))
+                    Catch ex As System.IO.IOException
+                        FileClose(NumFic)
+                        MessageBox.Show("Erreur ouverture Fichier " & TabLigne(2) & TabLigne(5) & ".gz")
+                        Return
+                    End Try
 
                     'Ligne suivante
                     Try
@@ -173,6 +183,7 @@ Public Class PesTitres
                     ident += 1
                 End While
             End If
+            FileClose(NumFic)
 
         Catch ex As System.IO.IOException
         End Try
@@ -205,9 +216,9 @@ Public Class PesTitres
         ' only the spellings written match, and "Pdf" keeps the default.
         PJct.MIMEType = "application/typ"
 
-        ' TNom(1) is the text between the first and second dot, so "a.b.pdf" yields "b". A name
-        ' with no dot throws IndexOutOfRangeException.
-        Dim TNom() As String = Split(TNomPJGz, ".")
+        ' TNom(1) is the extension, the text after the last dot, so "a.b.pdf" yields "pdf". A name
+        ' with no dot has none and keeps the default.
+        Dim TNom() As String = {TNomPJGz, Mid(Path.GetExtension(TNomPJGz), 2)}
         If TNom(1) = "pdf" Or TNom(1) = "PDF" Then
             PJct.MIMEType = "application/pdf"
         End If
@@ -246,12 +257,15 @@ Public Class PesTitres
         ' The path is ChemDoc & "Titre\archives" & Exer & "\gz\" & id & name & ".gz". For example,
         ' "s:\bdd\PJ\", "2012", "A1" and "f.pdf" give
         ' "s:\bdd\PJ\Titre\archives2012\gz\A1f.pdf.gz". FileShare.ReadWrite allows the read while
-        ' another process holds the file open for writing.
+        ' another process holds the file open for writing, and the file is read again until its
+        ' length stops changing.
         Fs = New FileStream(GzFic, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
         Read = New BinaryReader(Fs)     ' Créer un objet BinaryReader  
         PJct.Value = Read.ReadBytes(Fs.Length)
         While Fs.Length <> PJct.Value.Length
             Threading.Thread.Sleep(10)
+            Fs.Position = 0
+            PJct.Value = Read.ReadBytes(Fs.Length)
         End While
         Read.Close()  ' Fermer le flux - libérer les ressources  
         PJ.Contenu.Fichier = PJct

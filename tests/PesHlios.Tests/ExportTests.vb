@@ -125,6 +125,18 @@ Public Class ExportTests
         Assert.StartsWith("Hélios|", Messages.Single())
     End Sub
 
+    <Fact>
+    Public Sub MissingAttachmentFileShowsAnErrorAndWritesNothing()
+        EcrireEnTete("")
+        Ecrire("RECETTEPJ", "01|x|A1|nom1|Facture mars|f1.pdf" & vbLf & "02|x|C3|nom3|Absente|absente.pdf" & vbLf)
+        File.WriteAllBytes(Dossier & "docs/Titre/archives2024/gz/A1f1.pdf.gz", {1})
+
+        Lancer(Dossier & "docs/", "2024", "42")
+
+        Assert.Equal("|Erreur ouverture Fichier C3absente.pdf.gz", Messages.Single())
+        Assert.Empty(FichiersEcrits())
+    End Sub
+
     <Theory>
     <InlineData("12345678901234567890", "12345678901234567890")>
     <InlineData("   ", Nothing)>
@@ -157,10 +169,12 @@ Public Class ExportTests
             Assert.Equal(Attendus(Extension), TypeMime("f." & Extension))
             Assert.Equal(Attendus(Extension), TypeMime("f." & Extension.ToUpper()))
         Next
+        Assert.Equal("application/pdf", TypeMime("f.v2.pdf"))
     End Sub
 
     <Fact>
     Public Sub ToPJKeepsTheDefaultMimeTypeForAnUnknownExtension()
         Assert.Equal("application/typ", TypeMime("f.odt"))
+        Assert.Equal("application/typ", TypeMime("sansextension"))
     End Sub
 End Class

@@ -216,40 +216,40 @@ Public Class PesTitres
         ' only the spellings written match, and "Pdf" keeps the default.
         PJct.MIMEType = "application/typ"
 
-        ' TNom(1) is the extension, the text after the last dot, so "a.b.pdf" yields "pdf". A name
-        ' with no dot has none and keeps the default.
-        Dim TNom() As String = {TNomPJGz, Mid(Path.GetExtension(TNomPJGz), 2)}
-        If TNom(1) = "pdf" Or TNom(1) = "PDF" Then
+        ' Extension is the text after the last dot, so "a.b.pdf" yields "pdf". A name with no dot
+        ' has none and keeps the default.
+        Dim Extension As String = Mid(Path.GetExtension(TNomPJGz), 2)
+        If Extension = "pdf" Or Extension = "PDF" Then
             PJct.MIMEType = "application/pdf"
         End If
-        If TNom(1) = "xls" Or TNom(1) = "XLS" Then
+        If Extension = "xls" Or Extension = "XLS" Then
             PJct.MIMEType = "application/excel"
         End If
-        If TNom(1) = "doc" Or TNom(1) = "docx" Then
+        If Extension = "doc" Or Extension = "docx" Then
             PJct.MIMEType = "application/msword"
         End If
-        If TNom(1) = "DOC" Or TNom(1) = "DOCX" Then
+        If Extension = "DOC" Or Extension = "DOCX" Then
             PJct.MIMEType = "application/msword"
         End If
-        If TNom(1) = "rtf" Or TNom(1) = "RTF" Then
+        If Extension = "rtf" Or Extension = "RTF" Then
             PJct.MIMEType = "application/rtf"
         End If
-        If TNom(1) = "xhl" Or TNom(1) = "XHL" Then
+        If Extension = "xhl" Or Extension = "XHL" Then
             PJct.MIMEType = "application/xhl"
         End If
-        If TNom(1) = "jpe" Or TNom(1) = "jpeg" Or TNom(1) = "jpg" Then
+        If Extension = "jpe" Or Extension = "jpeg" Or Extension = "jpg" Then
             PJct.MIMEType = "application/jpeg"
         End If
-        If TNom(1) = "JPE" Or TNom(1) = "JPEG" Or TNom(1) = "JPG" Then
+        If Extension = "JPE" Or Extension = "JPEG" Or Extension = "JPG" Then
             PJct.MIMEType = "application/jpeg"
         End If
-        If TNom(1) = "html" Or TNom(1) = "HTML" Then
+        If Extension = "html" Or Extension = "HTML" Then
             PJct.MIMEType = "text/html"
         End If
-        If TNom(1) = "txt" Or TNom(1) = "TXT" Then
+        If Extension = "txt" Or Extension = "TXT" Then
             PJct.MIMEType = "text/plain"
         End If
-        If TNom(1) = "xml" Or TNom(1) = "XML" Then
+        If Extension = "xml" Or Extension = "XML" Then
             PJct.MIMEType = "text/xml"
         End If
         Dim GzFic As String = ChemDoc + "Titre\archives" + Exer + "\gz\" + TIdUnique + TNomPJGz + ".gz"

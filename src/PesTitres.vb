@@ -190,7 +190,7 @@ Public Class PesTitres
 
         'Ecriture physique du fichier PES Aller
         SerializeObjectUtf8AndReplace("C:\Helios\" & SchPj & ".xml", newPES_Aller)
-        MessageBox.Show("Le fichier est mémorisé sur :" & Chr(13) & Chr(10) & "c:\helios\" & SchPj, "Hélios", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        MessageBox.Show("Le fichier est mémorisé sur :" & vbCrLf & "c:\helios\" & SchPj, "Hélios", MessageBoxButtons.OK, MessageBoxIcon.Information)
     End Sub
 
     ''' <summary>
@@ -285,7 +285,6 @@ Public Class PesTitres
 
         'Référence Compta
         ReDim PJ.RefCompta(0)
-        PJ.RefCompta(0) = New TPES_RefCompta
         ' The order number given on the command line is the identifier for every attachment.
         PJ.RefCompta(0) = ToRefCompta(TContenu, numMdt)
         Return PJ
